@@ -154,7 +154,7 @@ Namespace TotalAgility71DataSet1TableAdapters
                 "_NAME, [PROCESS_TYPE] = @PROCESS_TYPE WHERE (([PROCESS_ID] = @Original_PROCESS_I"& _ 
                 "D) AND ([VERSION] = @Original_VERSION) AND ([CREATION_DATE] = @Original_CREATION"& _ 
                 "_DATE) AND ([CREATOR] = @Original_CREATOR) AND ([PROCESS_NAME] = @Original_PROCE"& _ 
-                "SS_NAME) AND ([PROCESS_TYPE] = @Original_PROCESS_TYPE));"&Global.ChrW(13)&Global.ChrW(10)&"SELECT PROCESS_ID, VERSION, CREATION_DATE, CREATOR, "& _ 
+                "SS_NAME) AND ([PROCESS_TYPE] = @Original_PROCESS_TYPE));"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"SELECT PROCESS_ID, VERSION, CREATION_DATE, CREATOR, "& _ 
                 "PROCESS_NAME, PROCESS_TYPE FROM BUSINESS_PROCESS WHERE (PROCESS_ID = @PROCESS_ID"& _ 
                 ") AND (VERSION = @VERSION) ORDER BY CREATION_DATE DESC"
             Me._adapter.UpdateCommand.CommandType = Global.System.Data.CommandType.Text
@@ -186,7 +186,7 @@ Namespace TotalAgility71DataSet1TableAdapters
             Me._commandCollection(0) = New Global.System.Data.SqlClient.SqlCommand()
             Me._commandCollection(0).Connection = Me.Connection
             Me._commandCollection(0).CommandText = "SELECT     PROCESS_ID, VERSION, CREATION_DATE, CREATOR, PROCESS_NAME, PROCESS"& _ 
-                "_TYPE"&Global.ChrW(13)&Global.ChrW(10)&"FROM         BUSINESS_PROCESS"&Global.ChrW(13)&Global.ChrW(10)&"ORDER BY CREATION"& _ 
+                "_TYPE"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"FROM         BUSINESS_PROCESS"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"ORDER BY CREATION"& _ 
                 "_DATE DESC"
             Me._commandCollection(0).CommandType = Global.System.Data.CommandType.Text
         End Sub
