@@ -1,6 +1,3 @@
-Imports Microsoft.Win32
-Imports KTALogCollector.My
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
