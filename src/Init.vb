@@ -43,8 +43,8 @@ Public Class Init
     ''' </summary>
     Private Function CopyLogFiles(ByVal title As String, ByVal uninstallKey As String, ByVal folder As String, ByVal pattern As String, ByVal exportFolder As String) As String
         Dim installLocation As Object = My.Computer.Registry.GetValue(uninstallKey, "InstallLocation", Nothing)
-        If installLocation = "" OrElse Not IO.Directory.Exists(IO.Path.Combine(installLocation, folder)) Then Return title & ": nothing found"
-        Dim files As String() = IO.Directory.GetFiles(IO.Path.Combine(installLocation, folder), pattern)
+        Dim logFolder As String = If(installLocation = "", "", IO.Path.Combine(installLocation, folder))
+        Dim files As String() = If(IO.Directory.Exists(logFolder), IO.Directory.GetFiles(logFolder, pattern), {})
         If files.Length = 0 Then Return title & ": nothing found"
         IO.Directory.CreateDirectory(IO.Path.Combine(exportFolder, title))
         For Each file As String In files
