@@ -23,7 +23,7 @@ Public Class SelectExportoption
         Dim TAInstallRegString4 As Object
         Dim TSInstallRegString1 As Object
         Dim TSInstallRegString2 As Object
-        Dim TSInstallRegstring3 As Object
+        Dim TSInstallRegString3 As Object
         Dim TSInstallRegString4 As Object
         Dim TSInstallRegString5 As Object
         Dim TaNuxSuite As Object
@@ -47,7 +47,7 @@ Public Class SelectExportoption
         TAInstallRegString4 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{9ACF519F-2883-4C06-BDB5-7259A182C915}", "DisplayVersion", Nothing)
         TSInstallRegString1 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{FC229F71-E0E0-4E8C-9F60-0D1C8D2B7186}", "InstallLocation", Nothing)
         TSInstallRegString2 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{69B992F4-DBA8-4967-BCAC-33373A531021}", "DisplayVersion", Nothing)
-        TSInstallRegstring3 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{E3E0C8CE-B530-44FC-BB3E-8DB9316C6D54}", "InstallLocation", Nothing)
+        TSInstallRegString3 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{E3E0C8CE-B530-44FC-BB3E-8DB9316C6D54}", "InstallLocation", Nothing)
         TSInstallRegString4 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{EAAAEAC4-A046-4DAE-9D1C-5888D5A01652}", "DisplayVersion", Nothing)
         TSInstallRegString5 = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{31DFBDD4-2B84-4D5D-9331-87336F841DCC}", "InstallLocation", Nothing)
         TaNuxSuiteVersion = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\{35EB67ED-A3C1-44A1-AAFA-5D2F830A4645}", "DisplayVersion", Nothing)
@@ -66,7 +66,7 @@ Public Class SelectExportoption
         ' The form closes only when all 22 lookups come back empty, and one non-empty value
         ' anywhere keeps it open. With Object operands this = "" test is late-bound, and Nothing
         ' compares equal to "". And does not short-circuit, so every comparison runs.
-        If (TAInstallRegString1 = "" And TAInstallRegString2 = "") And (TAInstallRegString3 = "" And TAInstallRegString4 = "") And (TaNuxRawParser = "" And TaNuxProteomicsVersion = "") And (TSInstallRegString1 = "" And TSInstallRegString2 = "") And (TaNuxProteomics = "" And TaNuxToxVersion = "") And (TSInstallRegstring3 = "" And TSInstallRegString4 = "") And (TaNuxTox = "" And TaNuxWSPlannerVersion = "") And (TSInstallRegString5 = "" And TaNuxSuiteVersion = "") And (TaNuxWSPlanner = "" And TaNuxReportBuilderVersion = "") And (TaNuxSuite = "" And TaNuxRawParserVersion = "") And (TaNuxReportBuilder = "" And TaNuxRawParserVersion2 = "") Then
+        If (TAInstallRegString1 = "" And TAInstallRegString2 = "") And (TAInstallRegString3 = "" And TAInstallRegString4 = "") And (TaNuxRawParser = "" And TaNuxProteomicsVersion = "") And (TSInstallRegString1 = "" And TSInstallRegString2 = "") And (TaNuxProteomics = "" And TaNuxToxVersion = "") And (TSInstallRegString3 = "" And TSInstallRegString4 = "") And (TaNuxTox = "" And TaNuxWSPlannerVersion = "") And (TSInstallRegString5 = "" And TaNuxSuiteVersion = "") And (TaNuxWSPlanner = "" And TaNuxReportBuilderVersion = "") And (TaNuxSuite = "" And TaNuxRawParserVersion = "") And (TaNuxReportBuilder = "" And TaNuxRawParserVersion2 = "") Then
             MessageBox.Show("Total Agility and Transformation Server are not installed on this computer. Please run KTALogCollector where one or both are installed")
             ' Closing from Load means the selection screen is never shown to the user.
             Me.Close()
