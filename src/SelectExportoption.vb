@@ -5,8 +5,8 @@
 Public Class SelectExportoption
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        ' Show does not block and this form stays open. The checkbox states are not passed to Init
-        ' here.
+        ' Show does not block and this form stays open. Init reads the checkbox states from this
+        ' form's default instance.
         Init.Show()
     End Sub
 
